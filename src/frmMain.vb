@@ -8,7 +8,7 @@ Public Class frmMain
         MstHtmlEditor1.Focus()
     End Sub
 
-    Private Sub frmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize, MyBase.Layout
         ' The editor sits just below the menu strip and fills the rest of the client area. With
         ' the designer's 683x456 client size and a 25-pixel menu, that gives a location of (0, 25)
         ' and a size of 683x431.

@@ -1,0 +1,193 @@
+' Stand-in for the MstHtmlEditor control, a separately sold HTML editor component that can't be had.
+' It holds only the members that the demo calls and does their work on the document's HTML text,
+' which it shows as it is: a renderer is not rebuilt. It holds no valid licence key and always runs
+' as an unlicensed evaluation copy.
+
+Public Enum EditorMode
+    WYSIWYG
+    Source
+End Enum
+
+Public Enum ToolbarButton
+    [New]
+    Open
+    Save
+    SaveAs
+    PrintPreview
+    Print
+    Undo
+    Redo
+    Cut
+    Copy
+    Paste
+    SelectAll
+    Image
+    Line
+    Symbol
+    Hyperlink
+End Enum
+
+Public Class ToolbarButtonEventArgs
+    Inherits EventArgs
+
+    Public ReadOnly Button As ToolbarButton
+
+    Public Sub New(ByVal button As ToolbarButton)
+        Me.Button = button
+    End Sub
+End Class
+
+Public Class ToolbarButtons
+    Friend ReadOnly Items As New Dictionary(Of ToolbarButton, ToolStripButton)
+
+    Public ReadOnly Property SaveAs() As ToolStripButton
+        Get
+            Return Items(ToolbarButton.SaveAs)
+        End Get
+    End Property
+End Class
+
+Public Class Selection
+    Private ReadOnly Box As RichTextBox
+
+    Friend Sub New(ByVal box As RichTextBox)
+        Me.Box = box
+    End Sub
+
+    Public ReadOnly Property CanCut() As Boolean
+        Get
+            Return Box.SelectionLength > 0
+        End Get
+    End Property
+
+    Public ReadOnly Property CanCopy() As Boolean
+        Get
+            Return Box.SelectionLength > 0
+        End Get
+    End Property
+
+    Public ReadOnly Property CanPaste() As Boolean
+        Get
+            Return Clipboard.ContainsText()
+        End Get
+    End Property
+
+    Public ReadOnly Property CanDelete() As Boolean
+        Get
+            Return Box.SelectionLength > 0
+        End Get
+    End Property
+
+    Public Sub Delete()
+        Box.SelectedText = ""
+    End Sub
+End Class
+
+Public Class MstHtmlEditor
+    Inherits UserControl
+
+    Public Event UpdateUI As EventHandler
+    Public Event ToolbarButtonClick(ByVal sender As Object, ByVal e As ToolbarButtonEventArgs)
+
+    Public Property LicenseKey As String
+    Public ReadOnly Property ToolbarButtons As New ToolbarButtons
+    Public ReadOnly Property Selection As Selection
+
+    Private ReadOnly Toolbar As New ToolStrip With {.LayoutStyle = ToolStripLayoutStyle.Flow}
+    Private ReadOnly ModeButton As New ToolStripButton("HTML Source") With {.CheckOnClick = True}
+    Private WithEvents Box As New RichTextBox With {.Dock = DockStyle.Fill, .AcceptsTab = True, .DetectUrls = False}
+    ' The document's earlier and undone texts: Mono's own undo of a RichTextBox loses edits.
+    Private ReadOnly UndoTexts As New Stack(Of String), RedoTexts As New Stack(Of String)
+    Private LastText As String = ""
+    Private Restoring As Boolean
+
+    Public Sub New()
+        Selection = New Selection(Box)
+        For Each button As ToolbarButton In [Enum].GetValues(GetType(ToolbarButton))
+            Dim item As New ToolStripButton(button.ToString())
+            AddHandler item.Click, Sub() InvokeToolbarButtonClick(New ToolbarButtonEventArgs(button))
+            ToolbarButtons.Items(button) = item
+            Toolbar.Items.Add(item)
+        Next
+        AddHandler ModeButton.Click, Sub() OnUpdateUI()
+        Toolbar.Items.Add(ModeButton)
+        Controls.Add(Box)
+        Controls.Add(Toolbar)
+    End Sub
+
+    ''' <summary>WYSIWYG, or Source while the toolbar's HTML Source button is down.</summary>
+    Public ReadOnly Property EditorMode() As EditorMode
+        Get
+            Return If(ModeButton.Checked, EditorMode.Source, EditorMode.WYSIWYG)
+        End Get
+    End Property
+
+    Public ReadOnly Property CanUndo() As Boolean
+        Get
+            Return UndoTexts.Count > 0
+        End Get
+    End Property
+
+    Public ReadOnly Property CanRedo() As Boolean
+        Get
+            Return RedoTexts.Count > 0
+        End Get
+    End Property
+
+    Public Sub InvokeToolbarButtonClick(ByVal e As ToolbarButtonEventArgs)
+        RaiseEvent ToolbarButtonClick(Me, e)
+        Select Case e.Button
+            Case ToolbarButton.[New]
+                Box.Clear()
+                UndoTexts.Clear()
+                RedoTexts.Clear()
+            Case ToolbarButton.Undo
+                Restore(UndoTexts, RedoTexts)
+            Case ToolbarButton.Redo
+                Restore(RedoTexts, UndoTexts)
+            Case ToolbarButton.Cut
+                Box.Cut()
+            Case ToolbarButton.Copy
+                Box.Copy()
+            Case ToolbarButton.Paste
+                Box.Paste(DataFormats.GetFormat(DataFormats.Text))
+            Case ToolbarButton.SelectAll
+                Box.SelectAll()
+        End Select
+        OnUpdateUI()
+    End Sub
+
+    Public Sub ShowPageSetupDialog()
+    End Sub
+
+    Public Sub AboutBox()
+    End Sub
+
+    Private Sub Restore(ByVal source As Stack(Of String), ByVal target As Stack(Of String))
+        If source.Count = 0 Then Return
+        target.Push(Box.Text)
+        Restoring = True
+        Box.Text = source.Pop()
+        Restoring = False
+        LastText = Box.Text
+        Box.SelectionStart = Box.TextLength
+    End Sub
+
+    Private Sub Box_TextChanged() Handles Box.TextChanged
+        If Not Restoring AndAlso Box.Text <> LastText Then
+            UndoTexts.Push(LastText)
+            RedoTexts.Clear()
+            LastText = Box.Text
+        End If
+        OnUpdateUI()
+    End Sub
+
+    Private Sub OnUpdateUI() Handles Box.SelectionChanged
+        RaiseEvent UpdateUI(Me, EventArgs.Empty)
+    End Sub
+
+    Protected Overrides Sub OnCreateControl()
+        MyBase.OnCreateControl()
+        OnUpdateUI()
+    End Sub
+End Class
