@@ -100,6 +100,10 @@ Public Class MstHtmlEditor
     Private ReadOnly UndoTexts As New Stack(Of String), RedoTexts As New Stack(Of String)
     Private LastText As String = ""
     Private Restoring As Boolean
+    Private FileName As String
+    Private WithEvents Printing As New PrintDocument
+    Private PrintText As String, Printed As Integer
+    Private Const HtmlFiles As String = "HTML files (*.htm;*.html)|*.htm;*.html|All files (*.*)|*.*"
 
     Public Sub New()
         Selection = New Selection(Box)
@@ -138,9 +142,27 @@ Public Class MstHtmlEditor
         RaiseEvent ToolbarButtonClick(Me, e)
         Select Case e.Button
             Case ToolbarButton.[New]
-                Box.Clear()
-                UndoTexts.Clear()
-                RedoTexts.Clear()
+                OpenDocument("", Nothing)
+            Case ToolbarButton.Open
+                Using dialog As New OpenFileDialog With {.Filter = HtmlFiles}
+                    If dialog.ShowDialog(Me) = DialogResult.OK Then OpenDocument(File.ReadAllText(dialog.FileName), dialog.FileName)
+                End Using
+            Case ToolbarButton.Save, ToolbarButton.SaveAs
+                If FileName Is Nothing OrElse e.Button = ToolbarButton.SaveAs Then
+                    Using dialog As New SaveFileDialog With {.Filter = HtmlFiles}
+                        If dialog.ShowDialog(Me) <> DialogResult.OK Then Exit Select
+                        FileName = dialog.FileName
+                    End Using
+                End If
+                File.WriteAllText(FileName, Box.Text)
+            Case ToolbarButton.PrintPreview
+                Using dialog As New PrintPreviewDialog With {.Document = Printing}
+                    dialog.ShowDialog(Me)
+                End Using
+            Case ToolbarButton.Print
+                Using dialog As New PrintDialog With {.Document = Printing}
+                    If dialog.ShowDialog(Me) = DialogResult.OK Then Printing.Print()
+                End Using
             Case ToolbarButton.Undo
                 Restore(UndoTexts, RedoTexts)
             Case ToolbarButton.Redo
@@ -158,9 +180,34 @@ Public Class MstHtmlEditor
     End Sub
 
     Public Sub ShowPageSetupDialog()
+        Using dialog As New PageSetupDialog With {.Document = Printing}
+            dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     Public Sub AboutBox()
+    End Sub
+
+    Private Sub OpenDocument(ByVal text As String, ByVal path As String)
+        Box.Text = text
+        UndoTexts.Clear()
+        RedoTexts.Clear()
+        FileName = path
+    End Sub
+
+    Private Sub Printing_BeginPrint() Handles Printing.BeginPrint
+        PrintText = Box.Text
+        Printed = 0
+    End Sub
+
+    ''' <summary>Prints as much of the rest of the text as fits within the page's margins.</summary>
+    Private Sub Printing_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles Printing.PrintPage
+        Dim rest As String = PrintText.Substring(Printed)
+        Dim fitted, lines As Integer
+        e.Graphics.MeasureString(rest, Box.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, fitted, lines)
+        e.Graphics.DrawString(rest.Substring(0, fitted), Box.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        Printed += fitted
+        e.HasMorePages = fitted > 0 AndAlso Printed < PrintText.Length
     End Sub
 
     Private Sub Restore(ByVal source As Stack(Of String), ByVal target As Stack(Of String))
