@@ -104,6 +104,8 @@ Public Class MstHtmlEditor
     Private WithEvents Printing As New PrintDocument
     Private PrintText As String, Printed As Integer
     Private Const HtmlFiles As String = "HTML files (*.htm;*.html)|*.htm;*.html|All files (*.*)|*.*"
+    Private Const ImageFiles As String = "Images (*.png;*.jpg;*.jpeg;*.gif;*.bmp)|*.png;*.jpg;*.jpeg;*.gif;*.bmp|All files (*.*)|*.*"
+    Private Shared ReadOnly Symbols As String() = {"©", "®", "™", "€", "£", "¥", "§", "¶", "°", "±", "×", "÷", "µ", "•", "…"}
 
     Public Sub New()
         Selection = New Selection(Box)
@@ -140,6 +142,8 @@ Public Class MstHtmlEditor
 
     Public Sub InvokeToolbarButtonClick(ByVal e As ToolbarButtonEventArgs)
         RaiseEvent ToolbarButtonClick(Me, e)
+        ' The Insert commands, Image to Hyperlink, work in WYSIWYG mode only.
+        If e.Button >= ToolbarButton.Image AndAlso EditorMode <> EditorMode.WYSIWYG Then Return
         Select Case e.Button
             Case ToolbarButton.[New]
                 OpenDocument("", Nothing)
@@ -175,6 +179,22 @@ Public Class MstHtmlEditor
                 Box.Paste(DataFormats.GetFormat(DataFormats.Text))
             Case ToolbarButton.SelectAll
                 Box.SelectAll()
+            Case ToolbarButton.Image
+                Using dialog As New OpenFileDialog With {.Filter = ImageFiles}
+                    If dialog.ShowDialog(Me) = DialogResult.OK Then Box.SelectedText = "<img src=""" & dialog.FileName & """>"
+                End Using
+            Case ToolbarButton.Line
+                Box.SelectedText = "<hr>"
+            Case ToolbarButton.Symbol
+                Dim symbol As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+                symbol.Items.AddRange(Symbols)
+                symbol.SelectedIndex = 0
+                If Ask("Symbol", symbol) Then Box.SelectedText = symbol.Text
+            Case ToolbarButton.Hyperlink
+                Dim address As New TextBox
+                If Ask("Hyperlink address", address) AndAlso address.Text <> "" Then
+                    Box.SelectedText = "<a href=""" & address.Text & """>" & If(Box.SelectedText = "", address.Text, Box.SelectedText) & "</a>"
+                End If
         End Select
         OnUpdateUI()
     End Sub
@@ -187,6 +207,18 @@ Public Class MstHtmlEditor
 
     Public Sub AboutBox()
     End Sub
+
+    ''' <summary>Shows a plain dialog with the one field, and tells whether OK closed it.</summary>
+    Private Function Ask(ByVal title As String, ByVal field As Control, Optional ByVal canCancel As Boolean = True) As Boolean
+        Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Dock = DockStyle.Bottom}
+        Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Dock = DockStyle.Bottom, .Visible = canCancel}
+        field.Dock = DockStyle.Top
+        Using dialog As New Form With {.Text = title, .ClientSize = New Size(320, 100), .FormBorderStyle = FormBorderStyle.FixedDialog,
+                                       .MinimizeBox = False, .MaximizeBox = False, .StartPosition = FormStartPosition.CenterParent, .AcceptButton = ok, .CancelButton = cancel}
+            dialog.Controls.AddRange({field, cancel, ok})
+            Return dialog.ShowDialog(Me) = DialogResult.OK
+        End Using
+    End Function
 
     Private Sub OpenDocument(ByVal text As String, ByVal path As String)
         Box.Text = text

@@ -1,8 +1,6 @@
 Public Class FileTests
     Inherits DemoTest
 
-    Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-    Private Shared ReadOnly FileName As Func(Of Control, Boolean) = Function(c) TypeOf c Is ComboBox AndAlso c.Text = ""
 
     <Fact>
     Sub OpenLoadsTheChosenFileAndCancelChangesNothing()

@@ -6,6 +6,9 @@ Public MustInherit Class DemoTest
     Implements IDisposable
 
     Protected ReadOnly Main As New Demo.frmMain()
+    Protected ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    ''' <summary>The file name box of a file dialog.</summary>
+    Protected Shared ReadOnly FileName As Func(Of Control, Boolean) = Function(c) TypeOf c Is ComboBox AndAlso c.Text = ""
 
     Protected Sub New()
         Main.Show()
