@@ -155,15 +155,24 @@ Public Class frmMain
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         ' Passing a URL to Process.Start opens it with the shell's default handler.
-        System.Diagnostics.Process.Start("http://www.editorvendor.example")
+        OpenUrl("http://www.editorvendor.example")
     End Sub
 
     Private Sub btnCheckUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckUpdates.Click
-        System.Diagnostics.Process.Start("http://www.editorvendor.example")
+        OpenUrl("http://www.editorvendor.example")
     End Sub
 
     Private Sub btnPurchase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPurchase.Click
-        System.Diagnostics.Process.Start("http://www.editorvendor.example/purchase.html")
+        OpenUrl("http://www.editorvendor.example/purchase.html")
+    End Sub
+
+    Private Sub OpenUrl(ByVal url As String)
+        Try
+            System.Diagnostics.Process.Start(url)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono's shell start runs the URL as a program; the desktop's URL opener takes it then.
+            System.Diagnostics.Process.Start("xdg-open", url)
+        End Try
     End Sub
 
     Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click

@@ -206,6 +206,9 @@ Public Class MstHtmlEditor
     End Sub
 
     Public Sub AboutBox()
+        Dim about As New Label With {.Height = 60, .Text = "MstHtmlEditor" & vbLf & "Version " &
+            GetType(MstHtmlEditor).Assembly.GetName().Version.ToString() & vbLf & "Unlicensed evaluation copy"}
+        Ask("About MstHtmlEditor", about, canCancel:=False)
     End Sub
 
     ''' <summary>Shows a plain dialog with the one field, and tells whether OK closed it.</summary>
