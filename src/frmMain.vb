@@ -11,7 +11,7 @@ Public Class frmMain
     Private Sub frmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize, MyBase.Layout
         ' The editor sits just below the menu strip and fills the rest of the client area. With
         ' the designer's 683x456 client size and a 25-pixel menu, that gives a location of (0, 25)
-        ' and a size of 683x431.
+        ' and a size of 683x431. Layout comes after the start-up autoscaling, which Resize precedes.
         MstHtmlEditor1.Location = New Point(0, MenuStrip1.Height)
         MstHtmlEditor1.Size = New Size(ClientSize.Width, ClientSize.Height - MenuStrip1.Height)
     End Sub
@@ -154,7 +154,7 @@ Public Class frmMain
 
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        ' Passing a URL to Process.Start opens it with the shell's default handler.
+        ' OpenUrl passes the URL to Process.Start, which opens it with the shell's default handler.
         OpenUrl("http://www.editorvendor.example")
     End Sub
 
