@@ -95,7 +95,7 @@ Public Class MstHtmlEditor
 
     Private ReadOnly Toolbar As New ToolStrip With {.LayoutStyle = ToolStripLayoutStyle.Flow}
     Private ReadOnly ModeButton As New ToolStripButton("HTML Source") With {.CheckOnClick = True}
-    Private WithEvents Box As New RichTextBox With {.Dock = DockStyle.Fill, .AcceptsTab = True, .DetectUrls = False}
+    Private WithEvents Box As New RichTextBox With {.Dock = DockStyle.Fill}
     ' The document's earlier and undone texts: Mono's own undo of a RichTextBox loses edits.
     Private ReadOnly UndoTexts As New Stack(Of String), RedoTexts As New Stack(Of String)
     Private LastText As String = ""
